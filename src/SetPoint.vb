@@ -18,6 +18,12 @@ Public Class SetPoint
         PictureBox1.SizeMode = PictureBoxSizeMode.CenterImage
     End Sub
 
+    '打开时画框
+    Private Sub SetPoint_Shown(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Shown
+        Application.DoEvents()
+        HuaJu()
+    End Sub
+
     '确定
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         ' LInPoint already holds the offset from the last mouse release; the cancel button closes
@@ -70,8 +76,8 @@ Public Class SetPoint
                 ' Reset measures from the image itself, which CenterImage has centred again.
                 FrmPhoto.LInPoint.X = (PictureBox1.Image.Width - ImgWeS) / 2
                 FrmPhoto.LInPoint.Y = (PictureBox1.Image.Height - IMgHeS) / 2
-                m_DriftX = 0
-                m_DriftY = 0
+                m_Leftx = 0
+                m_Lefty = 0
             End If
         Catch ex As Exception
         End Try
