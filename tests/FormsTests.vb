@@ -31,8 +31,8 @@ Public Class FormsTests
         Mouse(pb, "OnMouseUp", MouseButtons.Left, 200 + dx, 200 + dy)
     End Sub
 
-    ' 经主窗体的「设置裁切」打开 SetPoint，在对话框显示后执行 act
-    Private Shared Sub InSetPoint(ByVal f As TakePicture.FrmPhoto, ByVal act As Action(Of TakePicture.SetPoint))
+    ' 经主窗体的「设置裁切」打开 SetPoint，在对话框显示后执行 act，返回照片框大小
+    Private Shared Function InSetPoint(ByVal f As TakePicture.FrmPhoto, ByVal act As Action(Of TakePicture.SetPoint)) As Size
         Dim d As TakePicture.SetPoint = Forms.SetPoint
         Dim h As EventHandler = Nothing
         h = Sub()
@@ -41,19 +41,18 @@ Public Class FormsTests
                 d.BeginInvoke(Sub() act(d))
             End Sub
         AddHandler d.VisibleChanged, h
+        InSetPoint = d.PictureBox1.Size
         f.Button2.PerformClick()
-    End Sub
+    End Function
 
     <Fact>
     Public Sub CropDragThenOkShowsPhotoAtLInPoint()
         Dim f = OpenMain()
-        Dim w As Integer, h As Integer
-        InSetPoint(f, Sub(d)
-                          w = d.PictureBox1.Width : h = d.PictureBox1.Height
-                          Drag(d.PictureBox1, 30, 20)
-                          d.Button1.PerformClick()
-                      End Sub)
-        Assert.Equal(New Point((w - 358) / 2 - 30, (h - 441) / 2 - 20), f.LInPoint)
+        Dim box As Size = InSetPoint(f, Sub(d)
+            Drag(d.PictureBox1, 30, 20)
+            d.Button1.PerformClick()
+        End Sub)
+        Assert.Equal(New Point((box.Width - 358) / 2 - 30, (box.Height - 441) / 2 - 20), f.LInPoint)
         Dim crop As Bitmap = f.PictureBox1.Image
         Dim photo As New Bitmap(PhotoFile)
         Assert.Equal(New Size(358, 441), crop.Size)
@@ -67,33 +66,29 @@ Public Class FormsTests
         Dim f = OpenMain()
         Dim shown As Image = f.PictureBox1.Image
         InSetPoint(f, Sub(d)
-                          Drag(d.PictureBox1, 30, 20)
-                          d.Button2.PerformClick()
-                      End Sub)
+            Drag(d.PictureBox1, 30, 20)
+            d.Button2.PerformClick()
+        End Sub)
         Assert.Same(shown, f.PictureBox1.Image)
         ' 再次打开时从居中视图开始拖动
-        Dim w As Integer, h As Integer
-        InSetPoint(f, Sub(d)
-                          w = d.PictureBox1.Width : h = d.PictureBox1.Height
-                          Drag(d.PictureBox1, 10, 3)
-                          d.Button1.PerformClick()
-                      End Sub)
-        Assert.Equal(New Point((w - 358) / 2 - 10, (h - 441) / 2 - 3), f.LInPoint)
+        Dim box As Size = InSetPoint(f, Sub(d)
+            Drag(d.PictureBox1, 10, 3)
+            d.Button1.PerformClick()
+        End Sub)
+        Assert.Equal(New Point((box.Width - 358) / 2 - 10, (box.Height - 441) / 2 - 3), f.LInPoint)
     End Sub
 
     <Fact>
     Public Sub RightClickResetThenDragMeasuresFromCentredView()
         Dim f = OpenMain()
-        Dim w As Integer, h As Integer
-        InSetPoint(f, Sub(d)
-                          w = d.PictureBox1.Width : h = d.PictureBox1.Height
-                          Drag(d.PictureBox1, 100, 50)
-                          Mouse(d.PictureBox1, "OnMouseDown", MouseButtons.Right, 10, 10)
-                          Mouse(d.PictureBox1, "OnMouseUp", MouseButtons.Right, 10, 10)
-                          Drag(d.PictureBox1, 10, 3)
-                          d.Button1.PerformClick()
-                      End Sub)
-        Assert.Equal(New Point((w - 358) / 2 - 10, (h - 441) / 2 - 3), f.LInPoint)
+        Dim box As Size = InSetPoint(f, Sub(d)
+            Drag(d.PictureBox1, 100, 50)
+            Mouse(d.PictureBox1, "OnMouseDown", MouseButtons.Right, 10, 10)
+            Mouse(d.PictureBox1, "OnMouseUp", MouseButtons.Right, 10, 10)
+            Drag(d.PictureBox1, 10, 3)
+            d.Button1.PerformClick()
+        End Sub)
+        Assert.Equal(New Point((box.Width - 358) / 2 - 10, (box.Height - 441) / 2 - 3), f.LInPoint)
     End Sub
 
     <Fact>
