@@ -96,6 +96,8 @@ Public Class SetPoint
         rect.Y = (PictureBox1.Height - IMgHeS) / 2
         r_line = New Pen(Color.DarkOrchid, 2)
         g.DrawRectangle(r_line, rect)
+        r_line.Dispose()
+        g.Dispose()
     End Sub
     '取消
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
