@@ -1,9 +1,9 @@
 Public Class FrmPhoto
 
-    Public Const ImgWe As Integer = 358   '裁切框宽度（学籍照片）
-    Public Const ImgHe As Integer = 441   '裁切框高度
-    Public LInPoint As Point              '裁切框左上角在照片上的位置，SetPoint 回写
-    Private m_Photo As Bitmap             '打开的照片
+    Public Const FrameWidth As Integer = 358  '裁切框宽度（学籍照片）
+    Public Const FrameHeight As Integer = 441 '裁切框高度
+    Public LInPoint As Point                  '裁切框左上角在照片上的位置，SetPoint 回写
+    Private m_Photo As Bitmap                 '打开的照片
 
     '打开照片
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
@@ -27,8 +27,8 @@ Public Class FrmPhoto
 
     '裁切位置居中
     Private Sub CenterLpoint()
-        LInPoint.X = (m_Photo.Width - ImgWe) / 2
-        LInPoint.Y = (m_Photo.Height - ImgHe) / 2
+        LInPoint.X = (m_Photo.Width - FrameWidth) / 2
+        LInPoint.Y = (m_Photo.Height - FrameHeight) / 2
     End Sub
 
     '设置裁切
@@ -38,8 +38,8 @@ Public Class FrmPhoto
             Exit Sub
         End If
         SetPoint.PictureBox1.Image = m_Photo
-        SetPoint.ImgWeS = ImgWe
-        SetPoint.IMgHeS = ImgHe
+        SetPoint.FrameWidth = FrameWidth
+        SetPoint.FrameHeight = FrameHeight
         CenterLpoint()
         SetPoint.ShowDialog()
         ' 关闭后释放，下次打开时拖动偏移从零开始
@@ -48,7 +48,7 @@ Public Class FrmPhoto
 
     '按 LInPoint 裁切照片并显示，照片以外的部分留空
     Public Sub SetLpoint()
-        Dim bmp As New Bitmap(ImgWe, ImgHe)
+        Dim bmp As New Bitmap(FrameWidth, FrameHeight)
         Dim g As Graphics = Graphics.FromImage(bmp)
         g.DrawImageUnscaled(m_Photo, -LInPoint.X, -LInPoint.Y)
         g.Dispose()

@@ -6,8 +6,8 @@ Public Class SetPoint
     Private m_MousePosY As Integer
     Private m_DriftX As Integer
     Private m_DriftY As Integer
-    Public ImgWeS As Integer
-    Public IMgHeS As Integer
+    Public FrameWidth As Integer
+    Public FrameHeight As Integer
 
     Private Sub SetPoint_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
         PictureBox1.Image = Nothing
@@ -64,18 +64,18 @@ Public Class SetPoint
                 bmp.Dispose()
                 g.Dispose()
                 Me.Cursor = Cursors.Arrow
-                ' Frame corner relative to the moved image: box 640 wide, ImgWeS 400, image moved
+                ' Frame corner relative to the moved image: box 640 wide, FrameWidth 400, image moved
                 ' 30 right gives 120 - 30 = 90.
-                FrmPhoto.LInPoint.X = (PictureBox1.Width - ImgWeS) / 2 - m_Leftx '鼠标松开后判断位置
-                FrmPhoto.LInPoint.Y = (PictureBox1.Height - IMgHeS) / 2 - m_Lefty
+                FrmPhoto.LInPoint.X = (PictureBox1.Width - FrameWidth) / 2 - m_Leftx '鼠标松开后判断位置
+                FrmPhoto.LInPoint.Y = (PictureBox1.Height - FrameHeight) / 2 - m_Lefty
                 HuaJu()
             Else '复位
                 PictureBox1.SizeMode = PictureBoxSizeMode.CenterImage
                 PictureBox1.Refresh()
                 HuaJu()
                 ' Reset measures from the image itself, which CenterImage has centred again.
-                FrmPhoto.LInPoint.X = (PictureBox1.Image.Width - ImgWeS) / 2
-                FrmPhoto.LInPoint.Y = (PictureBox1.Image.Height - IMgHeS) / 2
+                FrmPhoto.LInPoint.X = (PictureBox1.Image.Width - FrameWidth) / 2
+                FrmPhoto.LInPoint.Y = (PictureBox1.Image.Height - FrameHeight) / 2
                 m_Leftx = 0
                 m_Lefty = 0
             End If
@@ -89,11 +89,11 @@ Public Class SetPoint
         Dim g As Graphics = PictureBox1.CreateGraphics
         Dim r_line As Pen
         Dim rect As Rectangle
-        rect.Height = IMgHeS
-        rect.Width = ImgWeS
+        rect.Height = FrameHeight
+        rect.Width = FrameWidth
         ' The frame stays centred on the box whatever the drag.
-        rect.X = (PictureBox1.Width - ImgWeS) / 2
-        rect.Y = (PictureBox1.Height - IMgHeS) / 2
+        rect.X = (PictureBox1.Width - FrameWidth) / 2
+        rect.Y = (PictureBox1.Height - FrameHeight) / 2
         r_line = New Pen(Color.DarkOrchid, 2)
         g.DrawRectangle(r_line, rect)
         r_line.Dispose()

@@ -52,10 +52,10 @@ Public Class FormsTests
             Drag(d.PictureBox1, 30, 20)
             d.Button1.PerformClick()
         End Sub)
-        Assert.Equal(New Point((box.Width - 358) / 2 - 30, (box.Height - 441) / 2 - 20), f.LInPoint)
+        Assert.Equal(New Point((box.Width - TakePicture.FrmPhoto.FrameWidth) / 2 - 30, (box.Height - TakePicture.FrmPhoto.FrameHeight) / 2 - 20), f.LInPoint)
         Dim crop As Bitmap = f.PictureBox1.Image
         Dim photo As New Bitmap(PhotoFile)
-        Assert.Equal(New Size(358, 441), crop.Size)
+        Assert.Equal(New Size(TakePicture.FrmPhoto.FrameWidth, TakePicture.FrmPhoto.FrameHeight), crop.Size)
         For Each p As Point In {New Point(0, 0), New Point(357, 400), New Point(123, 321)}
             Assert.Equal(photo.GetPixel(f.LInPoint.X + p.X, f.LInPoint.Y + p.Y).ToArgb(), crop.GetPixel(p.X, p.Y).ToArgb())
         Next
@@ -75,7 +75,7 @@ Public Class FormsTests
             Drag(d.PictureBox1, 10, 3)
             d.Button1.PerformClick()
         End Sub)
-        Assert.Equal(New Point((box.Width - 358) / 2 - 10, (box.Height - 441) / 2 - 3), f.LInPoint)
+        Assert.Equal(New Point((box.Width - TakePicture.FrmPhoto.FrameWidth) / 2 - 10, (box.Height - TakePicture.FrmPhoto.FrameHeight) / 2 - 3), f.LInPoint)
     End Sub
 
     <Fact>
@@ -88,7 +88,7 @@ Public Class FormsTests
             Drag(d.PictureBox1, 10, 3)
             d.Button1.PerformClick()
         End Sub)
-        Assert.Equal(New Point((box.Width - 358) / 2 - 10, (box.Height - 441) / 2 - 3), f.LInPoint)
+        Assert.Equal(New Point((box.Width - TakePicture.FrmPhoto.FrameWidth) / 2 - 10, (box.Height - TakePicture.FrmPhoto.FrameHeight) / 2 - 3), f.LInPoint)
     End Sub
 
     <Fact>
